@@ -63,7 +63,7 @@ Public Class AppSettings
     Private Shared vToolTip As Boolean = True
 
     ''' <summary>
-    ''' Relative name, combined with the folder from GetCurrentFolder, which ends in a backslash.
+    ''' Relative name, combined with the folder from GetCurrentFolder, which ends in a separator.
     ''' </summary>
     Shared filename As String = "system.xml"
 
@@ -136,11 +136,10 @@ Public Class AppSettings
 
         Try
 
-            ' CodeBase is a file URI, so the directory comes back with a "file:\" prefix. Mid from
-            ' position 7 drops those six characters: "file:\C:\Apps" becomes "C:\Apps", and the
-            ' trailing backslash is then added.
-            path = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase) 'gets the app folder
-            GetCurrentFolder = Mid(path, 7) & "\"
+            ' CodeBase is a file URI, so its local path is taken before the directory: "file:///C:/Apps/x.exe"
+            ' gives "C:\Apps", and the trailing separator is then added.
+            path = System.IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath) 'gets the app folder
+            GetCurrentFolder = path & System.IO.Path.DirectorySeparatorChar
 
 
         Catch myException As Exception

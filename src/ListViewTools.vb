@@ -28,7 +28,7 @@ Public Class ListViewTools
 	Public Shared Sub AddImageToList(ByRef imlLarge As ImageList, ByRef imlSmall As ImageList, ByVal ImageName As String)
 		If IntImageCol > -1 Then
 			Try
-				mBitmap = Bitmap.FromFile(frmMain.GetImagePath & "\" & ImageName)
+				mBitmap = Bitmap.FromFile(Replace(frmMain.GetImagePath & "\" & ImageName, "\", IO.Path.DirectorySeparatorChar))
 				gvImgLoadW = mBitmap.Size.Width
 				gvImgLoadH = mBitmap.Size.Height
 				imlLarge.Images.Add(CType(mBitmap, Image))

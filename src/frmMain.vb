@@ -59,7 +59,7 @@ Public Class frmMain
             ' The resource name must match the embedded file, namespace prefix included. oBitmap
             ' is the fallback image used when an edited image cannot be loaded.
             Dim oBitmapName As String = "garvinor.pimp.jpg"
-            Dim oAssembly As Reflection.Assembly = System.Reflection.Assembly.LoadFrom(Application.ExecutablePath)
+            Dim oAssembly As Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
             Dim oStream As System.IO.Stream = oAssembly.GetManifestResourceStream(oBitmapName)
             oBitmap = CType(Image.FromStream(oStream), Bitmap)
 
@@ -429,6 +429,8 @@ Public Class frmMain
 
     Private Sub SetGroups(ByVal column As Integer)
 
+        ' Holds the layout until every item is in its new group.
+        ListView1.BeginUpdate()
         ListView1.Groups.Clear()
 
         Dim map As Hashtable = groupTables(column)
@@ -445,6 +447,7 @@ Public Class frmMain
             ' the lookup yields Nothing and the item is left ungrouped.
             item.Group = CType(map(key), ListViewGroup)
         Next
+        ListView1.EndUpdate()
 
     End Sub
 
@@ -542,7 +545,7 @@ Public Class frmMain
         Try
             ' The full image comes from the collection folder. On any failure, the 80x80 thumbnail
             ' is shown instead.
-            Me.pbxItem.Image = Drawing.Image.FromFile(GetImagePath() & "\" & dtData.Rows(FullListIndex).Item(IntImageCol))
+            Me.pbxItem.Image = Drawing.Image.FromFile(Replace(GetImagePath() & "\" & dtData.Rows(FullListIndex).Item(IntImageCol), "\", IO.Path.DirectorySeparatorChar))
         Catch
             Me.pbxItem.Image = imageListLarge.Images.Item(intIndex)
         End Try
@@ -618,8 +621,8 @@ Public Class frmMain
             Try
                 ' Uses the record identifier as the image list slot, matching the load. Any
                 ' failure to read the file puts in the embedded fallback bitmap.
-                imageListLarge.Images.Item(intItemID) = Drawing.Image.FromFile(GetImagePath() & "\" & txtItem.Text)
-                imageListSmall.Images.Item(intItemID) = Drawing.Image.FromFile(GetImagePath() & "\" & txtItem.Text)
+                imageListLarge.Images.Item(intItemID) = Drawing.Image.FromFile(Replace(GetImagePath() & "\" & txtItem.Text, "\", IO.Path.DirectorySeparatorChar))
+                imageListSmall.Images.Item(intItemID) = Drawing.Image.FromFile(Replace(GetImagePath() & "\" & txtItem.Text, "\", IO.Path.DirectorySeparatorChar))
             Catch
                 imageListLarge.Images.Item(intItemID) = oBitmap
                 imageListSmall.Images.Item(intItemID) = oBitmap
