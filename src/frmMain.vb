@@ -440,7 +440,8 @@ Public Class frmMain
         Array.Sort(groups, New ListViewGroupSorter(ListView1.Sorting))
 
         ListView1.Groups.AddRange(groups)
-        For Each item As ListViewItem In ListView1.Items
+        ' A copy of the items: Mono re-sorts the list as each item changes group.
+        For Each item As ListViewItem In New ArrayList(ListView1.Items)
             Dim key As String = item.SubItems(column).Text
             If column = 0 Then key = key.Substring(0, 1)
             ' Every key is found only when CreateGroups ran after the last item change. Otherwise
@@ -920,7 +921,7 @@ Public Class frmMain
     Private Sub btnGo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGo.Click
 
         ' These are the placeholder texts txtSearch_Leave puts back, so they count as no criteria.
-        If txtSearch.Text = "numeric value" Or txtSearch.Text = "alphanumeric value" Or txtSearch.Text = "" Then
+        If txtSearch.Text = "numeric value" Or txtSearch.Text = "alphanumeric value" Or txtSearch.Text = "date value" Or txtSearch.Text = "" Then
             Messages.Msg("No search criteria entered!", "W", "")
             Exit Sub
         End If
