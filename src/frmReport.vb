@@ -173,7 +173,10 @@ Public Class frmReport
         If DataPresent = True Then
             rRowsPrinted = 0
             rPage = 0
+            ' Mono's preview leaves its own controller on the document, so Print would only preview.
+            Dim controller As PrintController = doc.PrintController
             Preview.ShowDialog()
+            doc.PrintController = controller
         Else
             Messages.Msg("No data has been generated.", "W", "")
         End If
@@ -467,6 +470,31 @@ Public Class frmReport
 
         ' The totals pass runs when any column has a total set, or when pGroup is not 99.
         If rTotals = True Or pGroup <> 99 Then
+            ' Adds the subtotal row of the group in MyGrp. rRows counts every row that will be
+            ' printed, including the subtotal rows and the grand totals row.
+            Dim AddSubtotal = Sub()
+                tRow = dtRpt.NewRow()
+                ' In a subtotal row, the group column holds the group value followed
+                ' by "[Tot]", which the print loop uses to find subtotal rows. Columns
+                ' with a pGrp entry hold the group total, and all other columns stay
+                ' empty.
+                tRow(0) = IIf(pGroup = 0, MyGrp & " [Tot]", IIf(pGrp(0) = "", "", tVal(0)))
+                tRow(1) = IIf(pGroup = 1, MyGrp & " [Tot]", IIf(pGrp(1) = "", "", tVal(1)))
+                tRow(2) = IIf(pGroup = 2, MyGrp & " [Tot]", IIf(pGrp(2) = "", "", tVal(2)))
+                tRow(3) = IIf(pGroup = 3, MyGrp & " [Tot]", IIf(pGrp(3) = "", "", tVal(3)))
+                tRow(4) = IIf(pGroup = 4, MyGrp & " [Tot]", IIf(pGrp(4) = "", "", tVal(4)))
+                tRow(5) = IIf(pGroup = 5, MyGrp & " [Tot] " & IIf(pGrp(5) = "", "", tVal(5)), IIf(pGrp(5) = "", "", tVal(5)))
+                tRow(6) = IIf(pGroup = 6, MyGrp & " [Tot]", IIf(pGrp(6) = "", "", tVal(6)))
+                tRow(7) = IIf(pGroup = 7, MyGrp & " [Tot]", IIf(pGrp(7) = "", "", tVal(7)))
+                If rCols > 7 Then
+                    tRow(8) = IIf(pGroup = 8, MyGrp & " [Tot]", IIf(pGrp(8) = "", "", tVal(8)))
+                    tRow(9) = IIf(pGroup = 9, MyGrp & " [Tot]", IIf(pGrp(9) = "", "", tVal(9)))
+                    tRow(10) = IIf(pGroup = 10, MyGrp & " [Tot]", IIf(pGrp(10) = "", "", tVal(10)))
+                End If
+                dtRpt.Rows.Add(tRow)
+                rRows += 1
+            End Sub
+
             'Create an extra row to store each grouping
             t = dtRpt.Rows.Count - 1
             n = 0
@@ -495,6 +523,9 @@ Public Class frmReport
                         If MyGrp <> CStr(dRow.Item(pGroup)) And MyGrp <> "" Or n = t Then
                             If n = t Then
                                 If MyGrp <> dRow.Item(pGroup) Then
+                                    ' The last row starts a group of its own, so the one before it
+                                    ' is closed first.
+                                    If MyGrp <> "" Then AddSubtotal()
                                     MyGrp = CStr(dRow.Item(pGroup))
                                     For p = 1 To rCols
                                         tVal(p) = 0
@@ -507,34 +538,13 @@ Public Class frmReport
                                 End If
                             End If
 
-                            tRow = dtRpt.NewRow()
-                            ' In a subtotal row, the group column holds the group value followed
-                            ' by "[Tot]", which the print loop uses to find subtotal rows. Columns
-                            ' with a pGrp entry hold the group total, and all other columns stay
-                            ' empty.
-                            tRow(0) = IIf(pGroup = 0, MyGrp & " [Tot]", IIf(pGrp(0) = "", "", tVal(0)))
-                            tRow(1) = IIf(pGroup = 1, MyGrp & " [Tot]", IIf(pGrp(1) = "", "", tVal(1)))
-                            tRow(2) = IIf(pGroup = 2, MyGrp & " [Tot]", IIf(pGrp(2) = "", "", tVal(2)))
-                            tRow(3) = IIf(pGroup = 3, MyGrp & " [Tot]", IIf(pGrp(3) = "", "", tVal(3)))
-                            tRow(4) = IIf(pGroup = 4, MyGrp & " [Tot]", IIf(pGrp(4) = "", "", tVal(4)))
-                            tRow(5) = IIf(pGroup = 5, MyGrp & " [Tot] " & IIf(pGrp(5) = "", "", tVal(5)), IIf(pGrp(5) = "", "", tVal(5)))
-                            tRow(6) = IIf(pGroup = 6, MyGrp & " [Tot]", IIf(pGrp(6) = "", "", tVal(6)))
-                            tRow(7) = IIf(pGroup = 7, MyGrp & " [Tot]", IIf(pGrp(7) = "", "", tVal(7)))
-                            If rCols > 7 Then
-                                tRow(8) = IIf(pGroup = 8, MyGrp & " [Tot]", IIf(pGrp(8) = "", "", tVal(8)))
-                                tRow(9) = IIf(pGroup = 9, MyGrp & " [Tot]", IIf(pGrp(9) = "", "", tVal(9)))
-                                tRow(10) = IIf(pGroup = 10, MyGrp & " [Tot]", IIf(pGrp(10) = "", "", tVal(10)))
-                            End If
-                            dtRpt.Rows.Add(tRow)
+                            AddSubtotal()
                             ' Start collecting the next group from this row, with its totals
                             ' cleared.
                             MyGrp = CStr(dRow.Item(pGroup))
                             For p = 1 To rCols
                                 tVal(p) = 0
                             Next
-                            ' rRows counts every row that will be printed, including the subtotal
-                            ' rows and the grand totals row.
-                            rRows += 1
                         ElseIf MyGrp = "" Then
                             MyGrp = CStr(dRow.Item(pGroup))
                         End If
@@ -554,7 +564,7 @@ Public Class frmReport
                 If pTot(i) <> "" Then
                     MyTyp = Mid(pTot(i), 1, 3)
                     nDec = CInt(Mid(pTot(i), 4, 1))
-                    gVal(i) = CDbl(Format(GetTotals(gVal(i), MyTyp), GetFormat(nDec)))
+                    gVal(i) = CDbl(Format(GetTotals(gVal(i), MyTyp, t + 1), GetFormat(nDec)))
                 End If
             Next
 
@@ -598,11 +608,12 @@ Public Class frmReport
     ''' <summary>
     ''' If the type is not SUM, CNT or AVG, the function returns 0.
     ''' </summary>
-    Private Function GetTotals(ByVal MyTot As Double, ByVal MyTyp As String) As Double
+    Private Function GetTotals(ByVal MyTot As Double, ByVal MyTyp As String, ByVal MyCount As Integer) As Double
         If MyTyp = "SUM" Or MyTyp = "CNT" Then
             GetTotals = MyTot
         ElseIf MyTyp = "AVG" Then
-            GetTotals = MyTot / dtRpt.Rows.Count
+            ' MyCount is the number of records; dtRpt also holds the subtotal rows by now.
+            GetTotals = MyTot / MyCount
         End If
     End Function
     Private Sub SortData(ByVal sort As String)

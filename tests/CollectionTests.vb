@@ -112,17 +112,11 @@ Public Class CollectionTests
         OnUi(Sub()
                  Dim f = LoadMovies()
                  ShowRecord(f, "Alien")
-                 Dim edit = Sub(index As Integer, text As String)
-                                f.lbxItem.SelectedIndex = index
-                                Raise(f.lbxItem, "MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0))
-                                f.txtItem.Text = text
-                                Raise(f.txtItem, "LostFocus", EventArgs.Empty)
-                            End Sub
-                 edit(0, "Zulu")
+                 EditField(f, 0, "Zulu")
                  Assert.Equal("Zulu", dtData.Rows(0)("Title"))
                  Assert.Equal("Zulu", f.lblItem.Text)
                  Assert.Equal("A=Amadeus,B=Brazil,C=Casablanca,Z=Zulu", Groups(f))
-                 edit(4, "brazil.png")
+                 EditField(f, 4, "brazil.png")
                  Assert.Equal(Color.Blue.ToArgb(), CType(f.pbxItem.Image, Bitmap).GetPixel(40, 40).ToArgb())
                  Assert.Equal(Color.Blue.ToArgb(), CType(imageListLarge.Images(Item(f, "Zulu").ImageIndex), Bitmap).GetPixel(40, 40).ToArgb())
                  f.lbxItem.SelectedIndex = 6
@@ -174,6 +168,30 @@ Public Class CollectionTests
                  Dim tip = f.tol.GetToolTip(f.ListView1)
                  Assert.StartsWith("Title : Casablanca" & vbCr & "Year : 1942" & vbCr, tip)
                  Assert.Contains("Genre : Drama" & vbCr, tip)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveBacksUpTheOldFileAndWritesTheChangesThatReloadWithTheirTypes()
+        OnUi(Sub()
+                 Dim f = LoadMovies()
+                 ShowRecord(f, "Alien")
+                 EditField(f, 0, "Zulu")
+                 f.xbAdd.btn.PerformClick()
+                 Answers.Enqueue("Yes")
+                 f.xbSave.btn.PerformClick()
+                 Assert.Equal("Save has been performed successfully!" & vbCr, Seen.Last())
+                 Assert.Single(Directory.GetFiles(Folder & "backup", "movies20*.xls"))
+                 f.muiLoad.PerformClick()
+                 f.btnLoadOk.PerformClick()
+                 Assert.Equal("A=Amadeus,B=Brazil,C=Casablanca,N=New5,Z=Zulu", Groups(f))
+                 Assert.Equal({GetType(String), GetType(Double), GetType(Date)}, {dtData.Columns(0).DataType, dtData.Columns(1).DataType, dtData.Columns(2).DataType})
+                 Assert.Equal(#9/19/1984#, dtData.Select("Title = 'Amadeus'")(0)("Released"))
+                 AppSettings.Environment.MoveSheetOnBackup = False
+                 Answers.Enqueue("Yes")
+                 f.muiSave.PerformClick()
+                 Assert.Single(Directory.GetFiles(Folder & "data/movies", "movies20*.xls"))
+                 Assert.True(File.Exists(Folder & "data/movies/movies.xls"))
              End Sub)
     End Sub
 

@@ -15,6 +15,12 @@ Friend Module Harness
     Public ReadOnly Seen As New List(Of String)
     Private ReadOnly Pending As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private Failure As ExceptionDispatchInfo
+    ''' <summary>The program's shared state as a new process has it, put back at each start.</summary>
+    Private ReadOnly Initial As List(Of KeyValuePair(Of FieldInfo, Object)) =
+        (From t In {GetType(AppSettings), GetType(modDeclarations)}
+         From fi In t.GetFields(BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+         Where Not fi.IsLiteral AndAlso Not fi.IsInitOnly
+         Select New KeyValuePair(Of FieldInfo, Object)(fi, fi.GetValue(Nothing))).ToList()
 
     Public ReadOnly Property Folder As String
         Get
@@ -105,10 +111,13 @@ Friend Module Harness
         Return Start()
     End Function
 
-    ''' <summary>Starts the program as a new process does, with no collection loaded.</summary>
+    ''' <summary>Starts the program as a new process does.</summary>
     Public Function Start() As frmMain
-        dtData = Nothing
-        dtSearch = Nothing
+        For Each field In Initial
+            field.Key.SetValue(Nothing, field.Value)
+        Next
+        thisThread = Thread.CurrentThread
+        originalCulture = thisThread.CurrentCulture
         Main().Show()
         Application.DoEvents()
         Return Main()
@@ -174,6 +183,14 @@ Friend Module Harness
     Public Sub ShowRecord(ByVal f As frmMain, ByVal title As String)
         Item(f, title).Selected = True
         Raise(f.ListView1, "DoubleClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Edits a field of the record shown: double-click, type, leave the box.</summary>
+    Public Sub EditField(ByVal f As frmMain, ByVal index As Integer, ByVal text As String)
+        f.lbxItem.SelectedIndex = index
+        Raise(f.lbxItem, "MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0))
+        f.txtItem.Text = text
+        f.lbxItem.Focus()
     End Sub
 
     ''' <summary>The group headers in list order, and each record's group.</summary>
