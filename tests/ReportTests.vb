@@ -4,14 +4,15 @@ Public Class ReportTests
 
     ''' <summary>
     ''' Loads the movies and opens the report wizard: Title, Year with the given total (2 SUM,
-    ''' 3 AVG) at one decimal, Genre grouped, then Generate Data.
+    ''' 3 AVG) at one decimal, Genre grouped, Title counted when countTitles, then Generate Data.
     ''' </summary>
-    Private Shared Function Generate(ByVal total As Integer) As FrmRptWiz
+    Private Shared Function Generate(ByVal total As Integer, Optional ByVal countTitles As Boolean = False) As FrmRptWiz
         LoadMovies()
         Dim w As New FrmRptWiz
         w.Show()
         Application.DoEvents()
         w.cboCol1.SelectedIndex = 1
+        If countTitles Then w.cbof1.SelectedIndex = 1
         w.cboCol2.SelectedIndex = 2
         w.cbof2.SelectedIndex = total
         w.cboDecimal.SelectedIndex = 1
@@ -39,10 +40,10 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub AnAverageIsOverTheRecordsNotTheSubtotalRows()
+    Public Sub CountAndAverageAreOverTheRecordsNotTheSubtotalRows()
         OnUi(Sub()
-                 Dim w = Generate(3)
-                 Assert.Equal("|1972.5|", Rows(w.dtGrp).Split({" / "}, StringSplitOptions.None).Last())
+                 Dim w = Generate(3, True)
+                 Assert.Equal("4|1972.5|", Rows(w.dtGrp).Split({" / "}, StringSplitOptions.None).Last())
              End Sub)
     End Sub
 
