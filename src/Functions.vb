@@ -351,20 +351,20 @@ Public Class Functions
 	End Function
 
 	''' <summary>
-	''' Returns the text after the last backslash, or "" if there is none. Example: "C:\a\pic.jpg"
-	''' gives "pic.jpg", or "pic" when MyExt is False. Removing the extension drops exactly four
-	''' characters.
+	''' Returns the text after the last backslash or slash, or "" if there is none. Example:
+	''' "C:\a\pic.jpg" gives "pic.jpg", or "pic" when MyExt is False. Removing the extension drops
+	''' exactly four characters.
 	''' </summary>
 	Public Shared Function ExtractFileName(ByVal MyPhrase As String, ByVal MyExt As Boolean) As String
 		Dim TempStr As String = ""
 		Dim I As Integer
 		For I = 1 To Len(MyPhrase)
 			TempStr = Right(MyPhrase, I)
-			If Left(TempStr, 1) = "\" Then
+			If Left(TempStr, 1) Like "[\/]" Then
 				Exit For
 			End If
 		Next
-		If Left(TempStr, 1) = "\" Then
+		If Left(TempStr, 1) Like "[\/]" Then
 			TempStr = Mid(TempStr, 2)
 			If MyExt = False Then
 				TempStr = Mid(TempStr, 1, Len(TempStr) - 4)
@@ -375,19 +375,19 @@ Public Class Functions
 		ExtractFileName = TempStr
 	End Function
 	''' <summary>
-	''' Keeps everything up to and including the last backslash. Example: "C:\a\pic.jpg" gives
-	''' "C:\a\". With no backslash it returns "".
+	''' Keeps everything up to and including the last backslash or slash. Example: "C:\a\pic.jpg"
+	''' gives "C:\a\". With neither it returns "".
 	''' </summary>
 	Public Shared Function ExtractPathName(ByVal MyPhrase) As String
 		Dim TempStr As String = ""
 		Dim I As Integer
 		For I = 1 To Len(MyPhrase)
 			TempStr = Right(CStr(MyPhrase), I)
-			If Left(TempStr, 1) = "\" Then
+			If Left(TempStr, 1) Like "[\/]" Then
 				Exit For
 			End If
 		Next
-		If Left(TempStr, 1) = "\" Then
+		If Left(TempStr, 1) Like "[\/]" Then
 			TempStr = Mid(CStr(MyPhrase), 1, Len(MyPhrase) - Len(TempStr) + 1)
 		Else
 			TempStr = ""

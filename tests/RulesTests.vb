@@ -40,8 +40,8 @@ Public Class RulesTests
 
     <Fact>
     Public Sub FileNamesPathsDatesAndVersions()
-        Assert.Equal({"pic.jpg", "pic", ""}, {Functions.ExtractFileName("C:\a\pic.jpg", True), Functions.ExtractFileName("/x\data\pic.jpg", False), Functions.ExtractFileName("pic.jpg", True)})
-        Assert.Equal({"C:\a\", ""}, {Functions.ExtractPathName("C:\a\pic.jpg"), Functions.ExtractPathName("pic.jpg")})
+        Assert.Equal({"pic.jpg", "pic", "books", ""}, {Functions.ExtractFileName("C:\a\pic.jpg", True), Functions.ExtractFileName("/x\data\pic.jpg", False), Functions.ExtractFileName("/home/books/books.xls", False), Functions.ExtractFileName("pic.jpg", True)})
+        Assert.Equal({"C:\a\", "/home/books/", ""}, {Functions.ExtractPathName("C:\a\pic.jpg"), Functions.ExtractPathName("/home/books/books.xls"), Functions.ExtractPathName("pic.jpg")})
         Assert.Equal({"05-Mar-2024", "05-Mar-2024 14:07:09", "2024"}, {Functions.FDate(#3/5/2024 2:07:09 PM#), Functions.FDate(#3/5/2024 2:07:09 PM#, True), Functions.FDate(#3/5/2024#, False, "yyyy")})
         Dim stamp = Functions.GenerateFileName()
         Assert.Matches("^\d{4}[A-Z][a-z]{2}\d{8}$", stamp)
