@@ -136,8 +136,8 @@ Public Class AppSettings
 
         Try
 
-            ' CodeBase is a file URI, so its local path is taken before the directory: "file:///C:/Apps/x.exe"
-            ' gives "C:\Apps", and the trailing separator is then added.
+            ' CodeBase is a file URI, so its local path is taken first: "file:///C:/Apps/x.exe" gives
+            ' the folder "C:\Apps", and the trailing separator is then added.
             path = System.IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath) 'gets the app folder
             GetCurrentFolder = path & System.IO.Path.DirectorySeparatorChar
 

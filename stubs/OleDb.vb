@@ -72,6 +72,7 @@ Namespace OleDb
             Next
 
             Dim formatter As New DataFormatter()
+            Dim evaluator As IFormulaEvaluator = book.GetCreationHelper().CreateFormulaEvaluator()
             For Each row As IRow In rows
                 Dim dr As DataRow = dt.NewRow()
                 For c As Integer = 0 To colCount - 1
@@ -86,7 +87,7 @@ Namespace OleDb
                     ElseIf kind = CellType.String Then
                         dr(names(c)) = cell.StringCellValue
                     Else
-                        dr(names(c)) = formatter.FormatCellValue(cell, book.GetCreationHelper().CreateFormulaEvaluator())
+                        dr(names(c)) = formatter.FormatCellValue(cell, evaluator)
                     End If
                 Next
                 dt.Rows.Add(dr)
