@@ -20,9 +20,10 @@ Public Class StartTests
                  Assert.Equal("movies", f.cboCollection.Items(0))
                  Assert.Empty(Seen)
              End Sub)
-        ' The program itself (here the title reads the test host's version) titles its window.
+        ' The program itself (here the title reads the test host's version) titles its window; only its
+        ' loaded window matches, as this process's windows read "GarviNor - " or "testhost - v... beta".
         Using program = Process.Start(New ProcessStartInfo("mono", "garvinor.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}),
-              find = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ^GarviNor getwindowname") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+              find = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ""^GarviNor - v"" getwindowname") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             If Not find.WaitForExit(60000) Then find.Kill()
             program.Kill()
             Assert.Equal("GarviNor - v0.1.2.18 beta", find.StandardOutput.ReadToEnd().Trim())
