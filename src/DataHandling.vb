@@ -231,14 +231,14 @@ Public Class DataHandling
 
     ' When False, the current recorded size is kept and only rescaled.
     If MySetDefaults = True Then
-      ' Any other index leaves the recorded size unchanged.
-      If frmMain.cboCollection.SelectedIndex = 0 Then
+      ' Any other slot leaves the recorded size unchanged.
+      If frmMain.GetCollectionSlot() = 0 Then
         gvImgRecWdt = AppSettings.Data.ImageWidth1
         gvImgRecHgt = AppSettings.Data.ImageHeight1
-      ElseIf frmMain.cboCollection.SelectedIndex = 1 Then
+      ElseIf frmMain.GetCollectionSlot() = 1 Then
         gvImgRecWdt = AppSettings.Data.ImageWidth2
         gvImgRecHgt = AppSettings.Data.ImageHeight2
-      ElseIf frmMain.cboCollection.SelectedIndex = 2 Then
+      ElseIf frmMain.GetCollectionSlot() = 2 Then
         gvImgRecWdt = AppSettings.Data.ImageWidth3
         gvImgRecHgt = AppSettings.Data.ImageHeight3
       End If

@@ -70,7 +70,7 @@ Public Class Functions
 	Public Shared Function IsNull(ByVal MyDate As Date) As Boolean
 		Try
 			'Check for error on 'Object references is not an instance'
-			If IsDate(MyDate) Then
+			If Not IsDate(MyDate) Then
 				IsNull = True
 				Exit Function
 			End If
@@ -101,7 +101,7 @@ Public Class Functions
 				' position in FullString.
 				I = I + CharsGot - 1
 				TempString1 = Mid(FullString, CharsGot, I - CharsGot)
-				CharsGot = I + 1
+				CharsGot = I + Len(FindString)
 			End If
 			TempString2 += 1
 		Loop Until I = 0 Or TempString2 = Piece
@@ -134,7 +134,7 @@ Public Class Functions
 			pos = strTemp.IndexOf(sep)
 			If pos >= 0 Then
 				part = strTemp.Substring(0, pos)
-				strTemp = strTemp.Substring(pos + 1)
+				strTemp = strTemp.Substring(pos + sep.Length)
 			Else
 				part = strTemp
 				strTemp = ""
@@ -247,7 +247,7 @@ Public Class Functions
 			' converted falls back to GetEmptyDate.
 			Return FDate(EDate)
 		Catch ex As Exception
-			Return GetEmptyDate()
+			Return FDate(GetEmptyDate())
 		End Try
 	End Function
 
@@ -266,7 +266,7 @@ Public Class Functions
 
 	Public Shared Function GetEmptyDate() As Date
 		'============================
-		Dim EDate As Date = "31-12-9998"
+		Dim EDate As Date = #12/31/9998#
 		Return FDate(EDate)
 	End Function
 

@@ -28,7 +28,10 @@ Public Class ListViewTools
 	Public Shared Sub AddImageToList(ByRef imlLarge As ImageList, ByRef imlSmall As ImageList, ByVal ImageName As String)
 		If IntImageCol > -1 Then
 			Try
-				mBitmap = Bitmap.FromFile(Replace(frmMain.GetImagePath & "\" & ImageName, "\", IO.Path.DirectorySeparatorChar))
+				' A copy, so the file is closed once it is read.
+				Using img As Image = Bitmap.FromFile(Replace(frmMain.GetImagePath & "\" & ImageName, "\", IO.Path.DirectorySeparatorChar))
+					mBitmap = New Bitmap(img)
+				End Using
 				gvImgLoadW = mBitmap.Size.Width
 				gvImgLoadH = mBitmap.Size.Height
 				imlLarge.Images.Add(CType(mBitmap, Image))

@@ -138,7 +138,7 @@ Public Class Messages
             bMyResult = True
 
         Catch eX As Exception
-            Msg(115, eX.Message)
+            Msg("115", "E", eX.Message)
         End Try
 
         Return bMyResult

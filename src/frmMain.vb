@@ -79,8 +79,8 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' GetDataPath, GetImagePath and SetImageSize map combo index 0, 1 and 2 straight to slots 1, 2
-    ''' and 3, while blank slots are skipped here.
+    ''' Blank slots are skipped here, so GetDataPath, GetImagePath and SetImageSize map the chosen
+    ''' entry back to its slot with GetCollectionSlot.
     ''' </summary>
     Public Sub LoadCollections()
 
@@ -102,9 +102,19 @@ Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' The slot of the chosen collection, found by its name: 0, 1 and 2 for slots 1, 2 and 3, and
+    ''' -1 when none is chosen.
+    ''' </summary>
+    Public Function GetCollectionSlot() As Integer
+
+        Return Array.IndexOf(New String() {AppSettings.Data.CollectionName1, AppSettings.Data.CollectionName2, AppSettings.Data.CollectionName3}, cboCollection.SelectedItem)
+
+    End Function
+
     Public Function GetDataPath() As String
 
-        Select Case cboCollection.SelectedIndex
+        Select Case GetCollectionSlot()
 
             Case 0
                 Return AppSettings.Data.DataPath1
@@ -125,7 +135,7 @@ Public Class frmMain
 
     Public Function GetImagePath() As String
 
-        Select Case cboCollection.SelectedIndex
+        Select Case GetCollectionSlot()
 
             Case 0
                 Return AppSettings.Data.ImageFolder1
@@ -145,7 +155,7 @@ Public Class frmMain
 
     Public Sub SetImageSize(ByVal MyW As Integer, ByVal MyH As Integer)
 
-        Select Case cboCollection.SelectedIndex
+        Select Case GetCollectionSlot()
 
             Case 0
                 AppSettings.Data.ImageWidth1 = MyW
@@ -211,8 +221,8 @@ Public Class frmMain
 
             Case "Details List"
                 strLastView = View.Details
-                muiViewDetails.Checked = False
-                muiViewImages.Checked = True
+                muiViewDetails.Checked = True
+                muiViewImages.Checked = False
 
         End Select
 
@@ -287,7 +297,9 @@ Public Class frmMain
 
         If showPbr = True Then pbr.Value += 1
 
-        ' IntGroupColumn must be below the lbx item count.
+        ' A collection with no column at IntGroupColumn, the last one grouped on, starts grouped on
+        ' its first.
+        If IntGroupColumn >= lbx.Items.Count Then IntGroupColumn = 0
         lbx.SelectedIndex = IntGroupColumn
         lblSearchType.Text = "Searching on " & lbx.Items.Item(lbx.SelectedIndex).ToString
         DataHandling.SearchType(dtData.Columns(lbx.SelectedItem).DataType, cboSearch, txtSearch)
@@ -597,10 +609,12 @@ Public Class frmMain
         Dim intItemLoc As Integer = DataHandling.FindIndex(dtData, intItemID)
 
         Try
-            ' Empty text stores DBNull. A value the column cannot take is dropped silently, while
-            ' the lists below still show the typed text.
+            ' Empty text stores DBNull. A value the column cannot take is refused, and the lists
+            ' below keep the stored value.
             dtData.Rows(intItemLoc).Item(Me.lbxItem.SelectedIndex) = IIf(txtItem.Text = "", DBNull.Value, txtItem.Text)
         Catch
+            Messages.Msg("inputted value is not valid for this field!", "W", "")
+            Exit Sub
         End Try
 
         lbxItem.Items.Item(lbxItem.SelectedIndex) = txtItem.Text
@@ -608,11 +622,12 @@ Public Class frmMain
         ' Strips the " : " suffix added in ShowItem, so "Title : " becomes "Title".
         strColName = Mid(lbxItemCol.Items.Item(lbxItem.SelectedIndex).ToString, 1, Len(Me.lbxItemCol.Items.Item(lbxItem.SelectedIndex).ToString) - 3)
 
-        ' Hidden image and link columns have no ListView column to update.
-        If strColName = AppSettings.Environment.ImageColumnMatch And Not CBool(AppSettings.Environment.ShowImageColumn) Or strColName = AppSettings.Environment.LinkColumnMatch And Not CBool(AppSettings.Environment.ShowLinkColumn) Then
+        ' Hidden image and link columns have no ListView column to update. An emptied value shows
+        ' as "-", as a null cell does at load.
+        If UCase(strColName) = UCase(AppSettings.Environment.ImageColumnMatch) And Not CBool(AppSettings.Environment.ShowImageColumn) Or UCase(strColName) = UCase(AppSettings.Environment.LinkColumnMatch) And Not CBool(AppSettings.Environment.ShowLinkColumn) Then
             'don't update row if column not being displayed.
         Else
-            ListView1.Items.Item(ListView1.SelectedIndices.Item(0)).SubItems.Item(DataHandling.FindColIndex(ListView1, lbxItemCol.Items.Item(lbxItem.SelectedIndex).ToString)).Text = txtItem.Text
+            ListView1.Items.Item(ListView1.SelectedIndices.Item(0)).SubItems.Item(DataHandling.FindColIndex(ListView1, lbxItemCol.Items.Item(lbxItem.SelectedIndex).ToString)).Text = IIf(txtItem.Text = "", "-", txtItem.Text)
         End If
 
         lblItem.Text = ListView1.Items(ListView1.SelectedIndices.Item(0)).SubItems(0).Text
@@ -637,6 +652,7 @@ Public Class frmMain
             If dtData.Rows(intItemLoc).Item(IntWeblinkCol) IsNot DBNull.Value Then
                 If UCase(Mid(dtData.Rows(intItemLoc).Item(IntWeblinkCol), 1, 4)) = "HTTP" Then
                     lnkWeblink.Visible = True
+                    gvCurrentWebLink = dtData.Rows(intItemLoc).Item(IntWeblinkCol)
                 Else
                     lnkWeblink.Visible = False
                 End If
@@ -932,9 +948,12 @@ Public Class frmMain
         Dim drSearch() As DataRow
         Dim blnFound As Boolean
         Dim strRowSearch As String = ""
-        ' Quotes are doubled for the string literal in the filter. Numeric and date criteria go in
-        ' unescaped and rely on the IsNumeric and IsDate checks in txtSearch_Leave.
+        ' Quotes are doubled for the string literal in the filter, and in the like patterns
+        ' wildcards and brackets are bracketed so they match themselves. Numbers go in as the value
+        ' IsNumeric accepted in txtSearch_Leave, written the way the filter reads it; date criteria
+        ' go in unescaped and rely on the IsDate check there.
         Dim strValue As String = Replace(txtSearch.Text, "'", "''")
+        Dim strLike As String = System.Text.RegularExpressions.Regex.Replace(strValue, "[\[\]*%]", "[$0]")
 
         Select Case DataHandling.ReturnType(dtData.Columns(lbx.SelectedItem).DataType)
 
@@ -946,11 +965,11 @@ Public Class frmMain
                         ' For strings, search type 0 is contains, 1 starts with, 2 ends with and 3
                         ' equals. For numbers and dates, 0 is equals, 1 greater than and 2 less
                         ' than. Brackets let column names contain spaces.
-                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] like '%" & strValue & "%'"
+                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] like '%" & strLike & "%'"
                     Case 1
-                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] like '" & strValue & "%'"
+                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] like '" & strLike & "%'"
                     Case 2
-                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] like '%" & strValue & "'"
+                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] like '%" & strLike & "'"
                     Case 3
                         strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] = '" & strValue & "'"
                 End Select
@@ -960,11 +979,11 @@ Public Class frmMain
                 Select Case cboSearch.SelectedIndex
 
                     Case 0
-                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] = " & txtSearch.Text
+                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] = " & Str(CDbl(txtSearch.Text))
                     Case 1
-                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] > " & txtSearch.Text
+                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] > " & Str(CDbl(txtSearch.Text))
                     Case 2
-                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] < " & txtSearch.Text
+                        strRowSearch = "[" & lbx.Items.Item(lbx.SelectedIndex).ToString & "] < " & Str(CDbl(txtSearch.Text))
                 End Select
 
             Case 3 'Date
@@ -1029,12 +1048,6 @@ Public Class frmMain
         ElseIf txtSearch.ForeColor = Drawing.Color.Silver Then
             'do nothing
         Else
-
-            ' Quotes are swapped for backticks before the filter is built.
-            If txtSearch.Text <> "" And txtSearch.Enabled = True Then
-                txtSearch.Text = Replace(txtSearch.Text, "'", "`")
-                txtSearch.Text = Replace(txtSearch.Text, Chr(34), "`")
-            End If
 
             Select Case DataHandling.ReturnType(dtData.Columns(lbx.SelectedItem).DataType)
 
@@ -1214,9 +1227,9 @@ Public Class frmMain
 
         lblStatistics.Text = ""
         lblSetSize.Text = ""
-        lblColName.Text = cboCollection.SelectedText.ToString
+        lblColName.Text = cboCollection.Text
 
-        gvCurrentLoad = cboCollection.SelectedText
+        gvCurrentLoad = cboCollection.Text
         Dim OleDbConnection As New OleDb.OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0; data source='" & strLoader & " '; Extended Properties=Excel 8.0;")
 
         If Not dtData Is Nothing Then
@@ -1370,7 +1383,7 @@ Public Class frmMain
 
                     For intLoop = 0 To dtData.Columns.Count - 1
                         strToolTip &= dtData.Columns.Item(intLoop).ColumnName & " : "
-                        strToolTip = strToolTip & dtData.Rows(intItemIndex).Item(intLoop) & Chr(13)
+                        strToolTip = strToolTip & dtData.Rows(DataHandling.FindIndex(dtData, intItemIndex)).Item(intLoop) & Chr(13)
                     Next intLoop
 
                     tol.ShowAlways = True

@@ -468,8 +468,8 @@ Public Class frmReport
             End If
         Next
 
-        ' The totals pass runs when any column has a total set, or when pGroup is not 99.
-        If rTotals = True Or pGroup <> 99 Then
+        ' The totals pass runs when any column has a total set, or when pGroup is not -1.
+        If rTotals = True Or pGroup <> -1 Then
             ' Adds the subtotal row of the group in MyGrp. rRows counts every row that will be
             ' printed, including the subtotal rows and the grand totals row.
             Dim AddSubtotal = Sub()
@@ -527,7 +527,7 @@ Public Class frmReport
                                     ' is closed first.
                                     If MyGrp <> "" Then AddSubtotal()
                                     MyGrp = CStr(dRow.Item(pGroup))
-                                    For p = 1 To rCols
+                                    For p = 0 To rCols
                                         tVal(p) = 0
                                     Next
                                 End If
@@ -542,7 +542,7 @@ Public Class frmReport
                             ' Start collecting the next group from this row, with its totals
                             ' cleared.
                             MyGrp = CStr(dRow.Item(pGroup))
-                            For p = 1 To rCols
+                            For p = 0 To rCols
                                 tVal(p) = 0
                             Next
                         ElseIf MyGrp = "" Then
@@ -644,7 +644,6 @@ Public Class frmReport
                 If Microsoft.VisualBasic.Right$(MyFile, Len(tExp)) <> tExp Then
                     MyFile = MyFile & tExp
                 End If
-                Export.ExportHTML(dtRpt, MyFile)
                 Try
                     DoExport(cboExport.SelectedIndex, MyFile)
                     Messages.Msg("Data exported successfully!", "I", "")

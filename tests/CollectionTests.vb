@@ -36,6 +36,25 @@ Public Class CollectionTests
     End Sub
 
     <Fact>
+    Public Sub ABlankFirstSlotLeavesEachListedCollectionOnItsOwnSlot()
+        OnUi(Sub()
+                 WriteMovies()
+                 Dim f = StartClean()
+                 AppSettings.Data.DataPath2 = AppSettings.Data.DataPath1
+                 AppSettings.Data.ImageFolder2 = AppSettings.Data.ImageFolder1
+                 AppSettings.Data.ImageWidth2 = 64
+                 AppSettings.Data.ImageHeight2 = 48
+                 AppSettings.Data.CollectionName1 = ""
+                 AppSettings.Data.DataPath1 = ""
+                 f.LoadCollections()
+                 f.muiLoad.PerformClick()
+                 f.btnLoadOk.PerformClick()
+                 Assert.Equal("A=Alien+Amadeus,B=Brazil,C=Casablanca", Groups(f))
+                 Assert.Equal({"national geographic", "Set Image Size : 64 x 48 - Loaded Image Size : 64 x 48"}, {f.lblColName.Text, f.lblSetSize.Text})
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PicturesComeFromTheImageFolderWithTheFallbackForAMissingOne()
         OnUi(Sub()
                  Dim f = LoadMovies()
@@ -86,6 +105,12 @@ Public Class CollectionTests
                  Raise(f.ListView1, "ColumnClick", New ColumnClickEventArgs(0))
                  Assert.Equal("A=Alien+Amadeus,B=Brazil,C=Casablanca", Groups(f))
                  Assert.Equal(0, f.lbx.SelectedIndex)
+                 f.lbx.SelectedIndex = 3
+                 Raise(f.lbx, "Click", EventArgs.Empty)
+                 WriteSheet(AppSettings.Data.DataPath1, {New Object() {"Title", "Year"}, New Object() {"Zulu", 1990}, New Object() {"Alien", 1979}})
+                 f.muiLoad.PerformClick()
+                 f.btnLoadOk.PerformClick()
+                 Assert.Equal("A=Alien,Z=Zulu", Groups(f))
              End Sub)
     End Sub
 
@@ -116,9 +141,15 @@ Public Class CollectionTests
                  Assert.Equal("Zulu", dtData.Rows(0)("Title"))
                  Assert.Equal("Zulu", f.lblItem.Text)
                  Assert.Equal("A=Amadeus,B=Brazil,C=Casablanca,Z=Zulu", Groups(f))
+                 EditField(f, 1, "abc")
+                 Assert.Equal("inputted value is not valid for this field!", Seen.Last())
+                 Assert.Equal({1979.0, 1979.0}, {dtData.Rows(0)("Year"), f.lbxItem.Items(1)})
+                 EditField(f, 0, "")
+                 Assert.Equal(DBNull.Value, dtData.Rows(0)("Title"))
+                 Assert.Equal("-=-,A=Amadeus,B=Brazil,C=Casablanca", Groups(f))
                  EditField(f, 4, "brazil.png")
                  Assert.Equal(Color.Blue.ToArgb(), CType(f.pbxItem.Image, Bitmap).GetPixel(40, 40).ToArgb())
-                 Assert.Equal(Color.Blue.ToArgb(), CType(imageListLarge.Images(Item(f, "Zulu").ImageIndex), Bitmap).GetPixel(40, 40).ToArgb())
+                 Assert.Equal(Color.Blue.ToArgb(), CType(imageListLarge.Images(Item(f, "-").ImageIndex), Bitmap).GetPixel(40, 40).ToArgb())
                  f.lbxItem.SelectedIndex = 6
                  Raise(f.lbxItem, "MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0))
                  Assert.Equal("Record Identification value count be modified!", Seen.Last())
@@ -168,6 +199,13 @@ Public Class CollectionTests
                  Dim tip = f.tol.GetToolTip(f.ListView1)
                  Assert.StartsWith("Title : Casablanca" & vbCr & "Year : 1942" & vbCr, tip)
                  Assert.Contains("Genre : Drama" & vbCr, tip)
+                 ShowRecord(f, "Alien")
+                 Answers.Enqueue("Yes")
+                 f.xbDelete.btn.PerformClick()
+                 Raise(f.ListView1, "MouseMove", New MouseEventArgs(MouseButtons.None, 0, f.ListView1.Width - 5, f.ListView1.Height - 5, 0))
+                 bounds = Item(f, "Casablanca").Bounds
+                 Raise(f.ListView1, "MouseMove", New MouseEventArgs(MouseButtons.None, 0, bounds.X + bounds.Width \ 2, bounds.Y + bounds.Height \ 2, 0))
+                 Assert.StartsWith("Title : Casablanca" & vbCr, f.tol.GetToolTip(f.ListView1))
              End Sub)
     End Sub
 

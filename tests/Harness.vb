@@ -132,16 +132,26 @@ Friend Module Harness
         Dim dir As String = Folder & "data/movies/"
         If Directory.Exists(dir) Then Directory.Delete(dir, True)
         Directory.CreateDirectory(dir)
-        Dim book As New HSSFWorkbook
-        Dim sheet = book.CreateSheet("Sheet1")
-        Dim dates = book.CreateCellStyle()
-        dates.DataFormat = book.CreateDataFormat().GetFormat("dd-mmm-yyyy")
-        Dim rows As Object()() = {
+        WriteSheet(dir & "movies.xls", {
             New Object() {"Title", "Year", "Released", "Genre", "Image Name", "Weblink"},
             New Object() {"Alien", 1979, #5/25/1979#, "Horror", "alien.png", "http://example.org/alien"},
             New Object() {"Amadeus", 1984, #9/19/1984#, "Drama", "amadeus.png", Nothing},
             New Object() {"Casablanca", 1942, #11/26/1942#, "Drama", Nothing, Nothing},
-            New Object() {"Brazil", 1985, #2/20/1985#, "Comedy", "brazil.png", "none"}}
+            New Object() {"Brazil", 1985, #2/20/1985#, "Comedy", "brazil.png", "none"}})
+        For Each pic In {New KeyValuePair(Of String, Color)("alien.png", Color.Red), New KeyValuePair(Of String, Color)("brazil.png", Color.Blue)}
+            Using bmp As New Bitmap(64, 48)
+                Graphics.FromImage(bmp).Clear(pic.Value)
+                bmp.Save(dir & pic.Key)
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>Writes rows (text, whole numbers, dates; Nothing leaves a cell empty) as Sheet1 of an .xls.</summary>
+    Public Sub WriteSheet(ByVal path As String, ByVal rows As Object()())
+        Dim book As New HSSFWorkbook
+        Dim sheet = book.CreateSheet("Sheet1")
+        Dim dates = book.CreateCellStyle()
+        dates.DataFormat = book.CreateDataFormat().GetFormat("dd-mmm-yyyy")
         For r As Integer = 0 To rows.Length - 1
             Dim row = sheet.CreateRow(r)
             For c As Integer = 0 To rows(r).Length - 1
@@ -154,15 +164,9 @@ Friend Module Harness
                 End If
             Next
         Next
-        Using fs As New FileStream(dir & "movies.xls", FileMode.Create)
+        Using fs As New FileStream(path, FileMode.Create)
             book.Write(fs)
         End Using
-        For Each pic In {New KeyValuePair(Of String, Color)("alien.png", Color.Red), New KeyValuePair(Of String, Color)("brazil.png", Color.Blue)}
-            Using bmp As New Bitmap(64, 48)
-                Graphics.FromImage(bmp).Clear(pic.Value)
-                bmp.Save(dir & pic.Key)
-            End Using
-        Next
     End Sub
 
     ''' <summary>Starts clean with the movies collection written, and loads it.</summary>

@@ -27,6 +27,21 @@ Public Class ReportTests
         Return String.Join(" / ", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Take(3))))
     End Function
 
+    ''' <summary>Exports with the export button, answering its Save As dialog with name.</summary>
+    Private Shared Sub ExportAs(ByVal w As FrmRptWiz, ByVal name As String)
+        Dim field = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(w.SaveFile)
+        Dim answer As New Timer With {.Interval = 50}
+        AddHandler answer.Tick, Sub()
+                                    Dim dialog = CType(field("form"), Form)
+                                    If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                    answer.Dispose()
+                                    CType(field("fileNameComboBox"), ComboBox).Text = name
+                                    CType(field("openSaveButton"), Button).PerformClick()
+                                End Sub
+        answer.Start()
+        w.btnExport.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub GenerateDataGroupsWithSubtotalRowsAndAGrandTotal()
         OnUi(Sub()
@@ -72,6 +87,14 @@ Public Class ReportTests
                  data.ReadXml(New StringReader(written(3)))
                  Assert.Equal("ReportData", data.Tables(0).TableName)
                  Assert.Equal(7, data.Tables(0).Rows.Count)
+                 w.cboExport.SelectedIndex = 1
+                 File.Delete(Folder & "button.csv")
+                 ExportAs(w, Folder & "button")
+                 Assert.Equal("Data exported successfully!", Seen.Last())
+                 Assert.StartsWith("Title,Year,Genre,", File.ReadAllText(Folder & "button.csv"))
+                 Directory.CreateDirectory(Folder & "folder.csv")
+                 ExportAs(w, Folder & "folder")
+                 Assert.StartsWith("An error has been encountered!", Seen.Last())
              End Sub)
     End Sub
 

@@ -47,6 +47,15 @@ Public Class RulesTests
         Assert.Matches("^\d{4}[A-Z][a-z]{2}\d{8}$", stamp)
         Assert.Equal(Now.Year.ToString(), stamp.Substring(0, 4))
         Assert.Equal("0.1.2.18", Functions.GetVersionString(CStr(gvVersionNo)))
+        Assert.False(Functions.IsNull(#3/5/2024#))
+        ' Under the culture that frmMain_Load sets.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Assert.Equal(#12/31/9998#, Functions.GetEmptyDate())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>

@@ -22,6 +22,8 @@ Public Class SearchTests
                  Assert.Equal("Alien,Amadeus", Search(f, 0, 1, "a"))
                  Assert.Equal("Casablanca", Search(f, 0, 2, "ca"))
                  Assert.Equal("Brazil", Search(f, 0, 3, "brazil"))
+                 dtData.Rows(2)("Title") = "Casablanca [1]*"
+                 Assert.Equal("Casablanca [1]*", Search(f, 0, 0, "A [1]*"))
                  f.xbFull.btn.PerformClick()
                  Assert.Equal(4, f.ListView1.Items.Count)
                  Assert.StartsWith("Current Mode : Normal - Viewing 4 Records.", f.lblStatistics.Text)
@@ -34,7 +36,7 @@ Public Class SearchTests
         OnUi(Sub()
                  Dim f = LoadMovies()
                  Assert.Equal("Amadeus,Brazil", Search(f, 1, 1, "1980"))
-                 Assert.Equal("Alien", Search(f, 1, 0, "1979"))
+                 Assert.Equal("Alien", Search(f, 1, 0, "1,979"))
                  Assert.Equal("Casablanca", Search(f, 2, 2, "1/1/1950"))
                  Assert.Equal("Alien", Search(f, 2, 0, "25-May-1979"))
              End Sub)
