@@ -5,10 +5,7 @@ Inherits garvinor.frmReport
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' These are WithEvents fields. Assigning a new control to one detaches its Handles clauses
-    ''' from the old control and attaches them to the new one.
-    ''' </summary>
+#Region "Form Designer Fields"
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents cboOrient As System.Windows.Forms.ComboBox
@@ -107,6 +104,7 @@ Inherits garvinor.frmReport
     Friend WithEvents txtName As System.Windows.Forms.TextBox
     Friend WithEvents lblNPages As System.Windows.Forms.Label
     Friend WithEvents lblNRows As System.Windows.Forms.Label
+#End Region
 
     Private pLoadFlag As Boolean
     ''' <summary>

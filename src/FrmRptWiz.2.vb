@@ -1,6 +1,0 @@
-Partial Public Class FrmRptWiz
-    Inherits frmReport
-#Region "Form Designer Fields"
-
-#End Region
-End Class
