@@ -107,38 +107,19 @@ Inherits garvinor.frmReport
 #End Region
 
     Private pLoadFlag As Boolean
-    ''' <summary>
-    ''' A Boolean field already starts as False, so pLoadFlag and pLandscape share this starting
-    ''' value without an initializer.
-    ''' </summary>
     Private pModelFlag As Boolean = False
     Private pLandscape As Boolean
-    ''' <summary>
-    ''' ColVal(11) gives the upper bound, not the count. The array holds 12 elements, indexes 0
-    ''' through 11, so any number from 1 to 11 is a valid index without subtracting one.
-    ''' </summary>
     Private ColVal(11) As Integer
 
-    ''' <summary>
-    ''' InitializeComponent must run first. Until it does, every WithEvents control field is
-    ''' Nothing, and touching one raises NullReferenceException.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
 
-    ''' <summary>
-    ''' DebuggerNonUserCode makes the debugger step over this method rather than into it.
-    ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' disposing is False on the finalizer path, when managed objects may already be gone.
-        ' components stays Nothing if no component was ever added to it.
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        ' The base class call runs on both paths, so frmReport still releases its own resources
-        ' even when components is Nothing.
         MyBase.Dispose(disposing)
     End Sub
 End Class
