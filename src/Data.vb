@@ -526,10 +526,10 @@ Public Class AppSettings
             .btnGo.ForeColor = fc
             .btnLoadCancel.ForeColor = fc
             .btnLoadOk.ForeColor = fc
-            .btnItemClode2.ForeColor = fc
-            .btnItemClode.ForeColor = fc
-            .btnItemClode2.BackColor = bc
-            .btnItemClode.BackColor = bc
+            .btnItemClose2.ForeColor = fc
+            .btnItemClose.ForeColor = fc
+            .btnItemClose2.BackColor = bc
+            .btnItemClose.BackColor = bc
 
             .pbxSkin1.BackColor = bc
             .pbxskin2.BackColor = bc

@@ -1,7 +1,7 @@
 Partial Public Class FrmRptWiz
     Inherits frmReport
 
-    Private Sub frmRptSalesSummary_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmRptWiz_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ColourMe()
         Me.Opacity = AppSettings.Environment.Opacity
 
@@ -63,7 +63,7 @@ Partial Public Class FrmRptWiz
         End Try
     End Sub
 
-    Private Sub frmRptSalesSummary_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub FrmRptWiz_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         PopulateCombos()
         SetInitialCombos()
         InitialiseReport(pLandscape)

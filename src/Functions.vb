@@ -89,7 +89,7 @@ Public Class Functions
 	ByVal FindString As String) As String
 		'==================================
 		Dim I As Integer, TempString1 As String = ""
-		Dim NextDivider As Integer, TempString2 As Integer = 0
+		Dim NextDivider As Integer, PiecesGot As Integer = 0
 		Dim CharsGot As Integer = 1
 		Do
 			I = InStr(Mid(FullString, CharsGot, Len(FullString)), FindString)
@@ -103,10 +103,10 @@ Public Class Functions
 				TempString1 = Mid(FullString, CharsGot, I - CharsGot)
 				CharsGot = I + Len(FindString)
 			End If
-			TempString2 += 1
-		Loop Until I = 0 Or TempString2 = Piece
+			PiecesGot += 1
+		Loop Until I = 0 Or PiecesGot = Piece
 		' The text ran out of dividers before reaching the requested piece.
-		If TempString2 < Piece Then TempString1 = ""
+		If PiecesGot < Piece Then TempString1 = ""
 		GetPiece = TempString1
 	End Function
 

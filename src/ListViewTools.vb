@@ -120,14 +120,14 @@ Public Class ListViewTools
 	Public Shared Sub DeleteRecord(ByVal MyView As ListView, ByRef dt As DataTable, ByRef dtS As DataTable)
 		If Not Messages.BeforeDelete("") Then Exit Sub
 		Dim selectedIndex As Integer = MyView.SelectedIndices(0)
-		Dim DeleteIndexIndex As Integer = CInt(MyView.Items(selectedIndex).SubItems(MyView.Columns.Count - 1).Text)
+		Dim DeleteRecordId As Integer = CInt(MyView.Items(selectedIndex).SubItems(MyView.Columns.Count - 1).Text)
 		MyView.Items(selectedIndex).Remove()
-		dt.Rows(DataHandling.FindIndex(dt, DeleteIndexIndex)).Delete()
+		dt.Rows(DataHandling.FindIndex(dt, DeleteRecordId)).Delete()
 		' After Delete, AcceptChanges removes the row from the table at once.
 		dt.AcceptChanges()
 		' The second table is optional and is only touched when it has rows.
 		If Not dtS Is Nothing AndAlso dtS.Rows.Count > 0 Then
-			dtS.Rows(DataHandling.FindIndex(dtS, DeleteIndexIndex)).Delete()
+			dtS.Rows(DataHandling.FindIndex(dtS, DeleteRecordId)).Delete()
 			dtS.AcceptChanges()
 		End If
 		Messages.AfterDelete("")

@@ -38,11 +38,11 @@ Partial Class frmMain
         Me.pnlLoad = New System.Windows.Forms.Panel
         Me.lblLoad = New System.Windows.Forms.Label
         Me.pnlItem = New System.Windows.Forms.Panel
-        Me.btnItemClode2 = New System.Windows.Forms.Button
+        Me.btnItemClose2 = New System.Windows.Forms.Button
         Me.lnkWeblink = New System.Windows.Forms.LinkLabel
         Me.txtItem = New System.Windows.Forms.TextBox
         Me.lbxItemCol = New System.Windows.Forms.ListBox
-        Me.btnItemClode = New System.Windows.Forms.Button
+        Me.btnItemClose = New System.Windows.Forms.Button
         Me.lbxItem = New System.Windows.Forms.ListBox
         Me.lblItem = New System.Windows.Forms.Label
         Me.pbxItem = New System.Windows.Forms.PictureBox
@@ -272,11 +272,11 @@ Partial Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pnlItem.BackColor = System.Drawing.Color.White
-        Me.pnlItem.Controls.Add(Me.btnItemClode2)
+        Me.pnlItem.Controls.Add(Me.btnItemClose2)
         Me.pnlItem.Controls.Add(Me.lnkWeblink)
         Me.pnlItem.Controls.Add(Me.txtItem)
         Me.pnlItem.Controls.Add(Me.lbxItemCol)
-        Me.pnlItem.Controls.Add(Me.btnItemClode)
+        Me.pnlItem.Controls.Add(Me.btnItemClose)
         Me.pnlItem.Controls.Add(Me.lbxItem)
         Me.pnlItem.Controls.Add(Me.lblItem)
         Me.pnlItem.Controls.Add(Me.pbxItem)
@@ -286,16 +286,16 @@ Partial Class frmMain
         Me.pnlItem.TabIndex = 18
         Me.pnlItem.Visible = False
         '
-        'btnItemClode2
+        'btnItemClose2
         '
-        Me.btnItemClode2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnItemClode2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.btnItemClode2.Location = New System.Drawing.Point(735, 7)
-        Me.btnItemClode2.Name = "btnItemClode2"
-        Me.btnItemClode2.Size = New System.Drawing.Size(75, 25)
-        Me.btnItemClode2.TabIndex = 7
-        Me.btnItemClode2.Text = "< Back"
-        Me.btnItemClode2.UseVisualStyleBackColor = True
+        Me.btnItemClose2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnItemClose2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.btnItemClose2.Location = New System.Drawing.Point(735, 7)
+        Me.btnItemClose2.Name = "btnItemClose2"
+        Me.btnItemClose2.Size = New System.Drawing.Size(75, 25)
+        Me.btnItemClose2.TabIndex = 7
+        Me.btnItemClose2.Text = "< Back"
+        Me.btnItemClose2.UseVisualStyleBackColor = True
         '
         'lnkWeblink
         '
@@ -329,16 +329,16 @@ Partial Class frmMain
         Me.lbxItemCol.Size = New System.Drawing.Size(148, 416)
         Me.lbxItemCol.TabIndex = 4
         '
-        'btnItemClode
+        'btnItemClose
         '
-        Me.btnItemClode.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnItemClode.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.btnItemClode.Location = New System.Drawing.Point(735, 503)
-        Me.btnItemClode.Name = "btnItemClode"
-        Me.btnItemClode.Size = New System.Drawing.Size(75, 25)
-        Me.btnItemClode.TabIndex = 3
-        Me.btnItemClode.Text = "< Back"
-        Me.btnItemClode.UseVisualStyleBackColor = True
+        Me.btnItemClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnItemClose.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.btnItemClose.Location = New System.Drawing.Point(735, 503)
+        Me.btnItemClose.Name = "btnItemClose"
+        Me.btnItemClose.Size = New System.Drawing.Size(75, 25)
+        Me.btnItemClose.TabIndex = 3
+        Me.btnItemClose.Text = "< Back"
+        Me.btnItemClose.UseVisualStyleBackColor = True
         '
         'lbxItem
         '
@@ -956,7 +956,7 @@ Partial Class frmMain
     Friend WithEvents pbxItem As System.Windows.Forms.PictureBox
     Friend WithEvents lbxItem As System.Windows.Forms.ListBox
     Friend WithEvents lblItem As System.Windows.Forms.Label
-    Friend WithEvents btnItemClode As System.Windows.Forms.Button
+    Friend WithEvents btnItemClose As System.Windows.Forms.Button
     Friend WithEvents lbxItemCol As System.Windows.Forms.ListBox
     Friend WithEvents txtItem As System.Windows.Forms.TextBox
     Friend WithEvents lnkWeblink As System.Windows.Forms.LinkLabel
@@ -1018,7 +1018,7 @@ Partial Class frmMain
     Friend WithEvents muiBug As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents muiUsage As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tol As System.Windows.Forms.ToolTip
-    Friend WithEvents btnItemClode2 As System.Windows.Forms.Button
+    Friend WithEvents btnItemClose2 As System.Windows.Forms.Button
     Friend WithEvents pbxSkin1 As System.Windows.Forms.PictureBox
     Friend WithEvents pbxskin2 As System.Windows.Forms.PictureBox
     Friend WithEvents pbxskin3 As System.Windows.Forms.PictureBox

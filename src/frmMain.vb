@@ -565,7 +565,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub btnItemClode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnItemClode.Click, btnItemClode2.Click
+    Private Sub btnItemClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnItemClose.Click, btnItemClose2.Click
 
         PanelControl(0)
 
@@ -836,7 +836,7 @@ Public Class frmMain
     ''' <summary>
     ''' Deletion works only from the item panel, on the record shown there.
     ''' </summary>
-    Private Sub xbDelete_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbDelete.Clicked, muiDelete.Click
+    Private Sub xbDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbDelete.Clicked, muiDelete.Click
 
         If dtData Is Nothing Then
             Messages.Msg("No data available to delete.", "W", "")

@@ -70,7 +70,7 @@ Public Class frmReport
 #End Region
 
 #Region "Form Events"
-    Private Sub frmNormal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If AppSettings.Printing.prtPrinterDialog = False Then
             btnPrinter.Visible = False
         End If

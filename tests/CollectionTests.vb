@@ -125,7 +125,7 @@ Public Class CollectionTests
                  Assert.Equal("alien.png", f.lbxItem.Items(4))
                  Assert.True(f.lnkWeblink.Visible)
                  Assert.Equal("http://example.org/alien", gvCurrentWebLink)
-                 f.btnItemClode.PerformClick()
+                 f.btnItemClose.PerformClick()
                  Assert.True(f.ListView1.Visible And Not f.pnlItem.Visible)
                  ShowRecord(f, "Brazil")
                  Assert.False(f.lnkWeblink.Visible)
