@@ -21,7 +21,7 @@ Public Class AppSettings
     ''' <summary>
     ''' Kept as text. This number is also the version GetXML upgrades older settings files to.
     ''' </summary>
-    Private Shared vVersionNo As String = 10001218
+    Private Shared vVersionNo As String = gvVersionNo
     Private Shared vConnectionType As String = "2003"
 
     Private Shared vMsgBeforeUpd As Boolean = True
@@ -121,7 +121,7 @@ Public Class AppSettings
 
         End If
 
-        retval = AppSettings.GetXML(10001218)
+        retval = AppSettings.GetXML(gvVersionNo)
         ' Runs after loading so that the stored colours, not the initial defaults, reach the main
         ' window.
         ColourMe()
@@ -369,9 +369,9 @@ Public Class AppSettings
 
             ' A file saved by an older version lacks the attributes skipped above, so those fields
             ' still hold their defaults. The file is rewritten with the current number and those
-            ' defaults, then read again; the second pass sees 10001218 and doesn't take this
+            ' defaults, then read again; the second pass sees gvVersionNo and doesn't take this
             ' branch.
-            If AppSettings.ApplicationData.VersionNo < 10001218 Then
+            If AppSettings.ApplicationData.VersionNo < gvVersionNo Then
 
                 ' The reader still holds the settings file open, so it must be closed before
                 ' WriteXML recreates that same file.
@@ -381,12 +381,12 @@ Public Class AppSettings
 
                 End If
 
-                vVersionNo = 10001218
+                vVersionNo = gvVersionNo
 
                 If WriteXML() Then
 
-                    GetXML(10001218)
-                    Messages.ShowUpdateMessage(10001218)
+                    GetXML(gvVersionNo)
+                    Messages.ShowUpdateMessage(gvVersionNo)
 
                 End If
 

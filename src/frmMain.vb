@@ -46,7 +46,7 @@ Public Class frmMain
         'enforce culture for db operation
         thisThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
-        Me.Text = Application.ProductName & " - v" & Application.ProductVersion & " beta"
+        Me.Text = Application.ProductName & " - v" & Application.ProductVersion & " " & gvInstallType
 
         ' Only settings is enabled before a collection is loaded.
         ButtonControl("000001000")
