@@ -451,9 +451,7 @@ Public Class AppSettings
 
                     If Messages.Msg("A New update is available : " & Functions.GetVersionString(VersionNo) & vbCr & "Would you like to download this latest version?", "C", "") Then
 
-                        ' Process.Start with a URL opens it in the default browser; the returned
-                        ' Process is not needed.
-                        Dim myProcess As Process = System.Diagnostics.Process.Start("http://www.vendor.example/downloads.html")
+                        Process.Start("http://www.vendor.example/downloads.html")
 
                     End If
 

@@ -89,7 +89,7 @@ Public Class Functions
 	ByVal FindString As String) As String
 		'==================================
 		Dim I As Integer, TempString1 As String = ""
-		Dim NextDivider As Integer, PiecesGot As Integer = 0
+		Dim PiecesGot As Integer = 0
 		Dim CharsGot As Integer = 1
 		Do
 			I = InStr(Mid(FullString, CharsGot, Len(FullString)), FindString)

@@ -34,19 +34,19 @@ Public Class ListViewTools
 				End Using
 				gvImgLoadW = mBitmap.Size.Width
 				gvImgLoadH = mBitmap.Size.Height
-				imlLarge.Images.Add(CType(mBitmap, Image))
-				imlSmall.Images.Add(CType(mBitmap, Image))
+				imlLarge.Images.Add(mBitmap)
+				imlSmall.Images.Add(mBitmap)
 			Catch
 				gvImgLoadW = gvImgRecWdt
 				gvImgLoadH = gvImgRecHgt
-				imlLarge.Images.Add(CType(oBitmap, Image))
-				imlSmall.Images.Add(CType(oBitmap, Image))
+				imlLarge.Images.Add(oBitmap)
+				imlSmall.Images.Add(oBitmap)
 			End Try
 		Else
 			gvImgLoadW = gvImgRecWdt
 			gvImgLoadH = gvImgRecHgt
-			imlLarge.Images.Add(CType(oBitmap, Image))
-			imlSmall.Images.Add(CType(oBitmap, Image))
+			imlLarge.Images.Add(oBitmap)
+			imlSmall.Images.Add(oBitmap)
 		End If
 	End Sub
 
@@ -90,8 +90,8 @@ Public Class ListViewTools
 		Dim dr As DataRow = dtData.NewRow()
 		' The placeholder is added first so Images.Count - 1 is the new record's image index,
 		' which is stored in the last data column.
-		ImgListLrg.Images.Add(CType(oBitmap, Image))
-		ImgListSml.Images.Add(CType(oBitmap, Image))
+		ImgListLrg.Images.Add(oBitmap)
+		ImgListSml.Images.Add(oBitmap)
 		dr(0) = DataHandling.GetDefaultValue(dtData.Columns(0).DataType, 0) & CStr(IndexCount + 1)
 		Dim I As Integer
 		For I = 1 To dtData.Columns.Count - 1

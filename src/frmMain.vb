@@ -867,7 +867,6 @@ Public Class frmMain
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles xbAdd.Clicked, muiAdd.Click
 
         Dim intindex As Integer = -1
-        Dim lItem As New ListViewItem
 
         If dtData Is Nothing Then
             Messages.Msg("No sheet available to add to.", "W", "")
@@ -1363,7 +1362,7 @@ Public Class frmMain
 
         If AppSettings.Environment.ToolTip = True And muiViewDetails.Checked = False Then
 
-            Dim lsvItem As New Windows.Forms.ListViewItem
+            Dim lsvItem As Windows.Forms.ListViewItem
             Dim intItemIndex As Integer
             Dim intLoop As Integer
             Dim strToolTip As String = ""

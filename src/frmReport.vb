@@ -358,11 +358,9 @@ Public Class frmReport
     End Sub
 
     Private Sub DoLine(ByVal MyY As Integer, ByRef e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim xVari As Integer = 680
         Dim xVarr As Integer = 790
 
         If doc.DefaultPageSettings.Landscape = True Then
-            xVari = 1020
             xVarr = 1130
         End If
         e.Graphics.DrawLine(Pens.Black, rPos - 5, MyY, xVarr, MyY)
@@ -686,7 +684,6 @@ Public Class frmReport
         Return rVal
     End Function
     Private Sub DoExport(ByVal MyNo As Integer, ByVal MyFile As String)
-        Dim rVal As String = ""
         Select Case MyNo
             Case 1
                 Export.ExportCSV(dtRpt, MyFile)
