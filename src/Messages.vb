@@ -126,12 +126,12 @@ Public Class Messages
             strData = MyDate & strData
 
             'create text file and add error description..to logfile.txt.
-            Using SwRead As StreamWriter = File.AppendText(MyPath)
+            Using SwWrite As StreamWriter = File.AppendText(MyPath)
 
-                SwRead.WriteLine(strData)
-                If DoLine Then SwRead.WriteLine("---------------------------------------------------------------------------")
-                SwRead.Flush()
-                SwRead.Close()
+                SwWrite.WriteLine(strData)
+                If DoLine Then SwWrite.WriteLine("---------------------------------------------------------------------------")
+                SwWrite.Flush()
+                SwWrite.Close()
 
             End Using
 
