@@ -291,7 +291,7 @@ Public Class AppSettings
                     ' VersionNo is a String, and comparing it with a number makes VB convert it to
                     ' Double, so this is a numeric test. The version was read two lines above from
                     ' the same element.
-                    If AppSettings.ApplicationData.VersionNo >= 10001217 Then vConnectionType = CInt(Security.decrypt(reader.GetAttribute(2)))
+                    If AppSettings.ApplicationData.VersionNo >= 10001217 Then vConnectionType = Security.decrypt(reader.GetAttribute(2))
 
                 ElseIf reader.Name = "default" Then
 

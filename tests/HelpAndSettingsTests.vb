@@ -35,6 +35,19 @@ Public Class HelpAndSettingsTests
                  Start()
                  Assert.Equal({"books", Folder & "books.xls", "2007"}, {AppSettings.Data.CollectionName3, AppSettings.Data.DataPath3, AppSettings.ApplicationData.ConnectionType})
                  Assert.False(AppSettings.Environment.ToolTip)
+                 WhenShown(Of FrmSettings)(
+                     Sub(s)
+                         Raise(s.lnkData, "LinkClicked", New LinkLabelLinkClickedEventArgs(s.lnkData.Links(0)))
+                         s.cboConnection.SelectedIndex = 0
+                         Answers.Enqueue("Yes")
+                         s.btnUpdate.PerformClick()
+                         s.btnExit.PerformClick()
+                     End Sub)
+                 Main().xbSet.btn.PerformClick()
+             End Sub)
+        OnUi(Sub()
+                 Start()
+                 Assert.Equal("XP", AppSettings.ApplicationData.ConnectionType)
              End Sub)
     End Sub
 
